@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbComPort As ComboBox
+    Friend WithEvents cmbBaudRate As ComboBox
+    Friend WithEvents btnConfiguraCOM As Button
+    Friend WithEvents LblFreq2 As Label
+    Friend WithEvents LblComBaud As Label
+    Friend WithEvents BindingSource1 As BindingSource
+    Friend WithEvents BtTitolo11 As Button
+    Friend WithEvents CmbRadio As ComboBox
+    Friend WithEvents ChkOnTop As CheckBox
+    Friend WithEvents CmbMode As ComboBox
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents BtTitolo12 As Button
+    Friend WithEvents BtTitolo13 As Button
+    Friend WithEvents BtTitolo14 As Button
+    Friend WithEvents BtTitolo15 As Button
+    Friend WithEvents BtTitolo16 As Button
+    Friend WithEvents BtTitolo18 As Button
+    Friend WithEvents BtTitolo19 As Button
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents MENUToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Button10 As Button
+    Friend WithEvents HistoryNewsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HistoryNewsToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents REGISTERToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CheckUPDATEToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents Timer2 As Timer
+    Friend WithEvents TextBox2 As TextBox
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents BtTitolo17 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents WEBLINKToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents Button11 As Button
+    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+End Class
