@@ -254,6 +254,12 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub Form1_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        ' The port is closed and the settings saved on FormClosing; here OmniRig is released.
+        ActiveRig = Nothing
+        OmniRigEngine = Nothing
+    End Sub
+
     'FEED SETTINGS 
     Private Sub CaricaImpostazioni()
 

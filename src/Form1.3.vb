@@ -252,6 +252,14 @@ Partial Public Class Form1
         Me.TopMost = ChkOnTop.Checked
     End Sub
 
+    Private Sub ChkOnTop_Click(sender As Object, e As EventArgs) Handles ChkOnTop.Click
+        ' OnTop stays off while the program is not registered.
+        If ConfermaSeriale = 0 Then
+            ChkOnTop.Checked = False
+            MessageBox.Show("OnTop is available only to registered users: please REGISTER!", "OnTop", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
 
     Private Sub ChiamaModo()
 
@@ -387,6 +395,25 @@ Partial Public Class Form1
         End If
 
         LblComBaud.Text = "(" & cmbComPort.Text & "/" & cmbBaudRate.Text & ")"
+    End Sub
+
+    Private Sub cmbComPort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbComPort.SelectedIndexChanged, cmbBaudRate.SelectedIndexChanged
+        If isLoading OrElse isRestoring Then Exit Sub
+
+        If CmbRadio.Text.StartsWith("OMNIRIG") Then
+            MessageBox.Show("COM & BAUDRATE NOT IN USE WITH OMNIRIG", "OMNIRIG", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The last valid choice is put back without coming here again.
+            isRestoring = True
+            cmbComPort.SelectedItem = lastValidComPort
+            cmbBaudRate.SelectedItem = lastValidBaudRate
+            isRestoring = False
+            Exit Sub
+        End If
+
+        ' As on a radio change: an open port is closed and the label shows the choice; OPEN applies it.
+        CmbRadio_SelectedIndexChanged(sender, e)
+        lastValidComPort = cmbComPort.SelectedItem
+        lastValidBaudRate = cmbBaudRate.SelectedItem
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -554,6 +581,32 @@ Partial Public Class Form1
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         On Error Resume Next
         webView.Source = New Uri("https://www.hamsoftware.example/dxclusterclick/faq.htm")
+    End Sub
+
+    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+        On Error Resume Next
+        webView.Source = New Uri("https://www.hamsoftware.example/dxclusterclick/history.htm")
+    End Sub
+
+    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
+        MessageBox.Show("DxClusterClick " & appVersion, "DxClusterClick INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub RESTARTAPPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESTARTAPPToolStripMenuItem.Click
+        Application.Restart()
+    End Sub
+
+    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
+
+        MessageBox.Show("Remember to restart the application after making changes to the file in <MENU>FORCE RESTART APP>.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+        Try
+            ' Apre Notepad con il file del menu WEBLINK
+            System.Diagnostics.Process.Start("notepad.exe", PercorsoIni("DxClusterClick_web.ini"))
+        Catch ex As Exception
+            MessageBox.Show("Error DxClusterClick_web.ini: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+
     End Sub
 
     Private Sub REGISTERToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles REGISTERToolStripMenuItem.Click

@@ -242,6 +242,33 @@ document.addEventListener('dblclick', e => {
         Await CaricaURL()
     End Sub
 
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        webView.GoBack()
+    End Sub
+
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        webView.GoForward()
+    End Sub
+
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+        webView.Reload()
+    End Sub
+
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+        ComboBox1.Text = ""
+    End Sub
+
+    Private Sub btnZoomIn_Click(sender As Object, e As EventArgs) Handles btnZoomIn.Click
+        zoomLevel += 10
+        webView.ZoomFactor = zoomLevel / 100
+    End Sub
+
+    Private Sub btnZoomOut_Click(sender As Object, e As EventArgs) Handles btnZoomOut.Click
+        ' The zoom stays above zero.
+        If zoomLevel > 10 Then zoomLevel -= 10
+        webView.ZoomFactor = zoomLevel / 100
+    End Sub
+
     Private Async Function CaricaURL() As Task
         Dim Es As String = ComboBox1.Text.Trim()
         If Not String.IsNullOrWhiteSpace(Es) Then

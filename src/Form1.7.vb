@@ -10,6 +10,12 @@ Imports System.Net.Http
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    ' Left click opens the button's link, right click edits its title and link.
+    Private Sub BtTitolo_MouseDown(sender As Object, e As MouseEventArgs) Handles BtTitolo1.MouseDown, BtTitolo2.MouseDown, BtTitolo3.MouseDown, BtTitolo4.MouseDown, BtTitolo5.MouseDown, BtTitolo6.MouseDown, BtTitolo7.MouseDown, BtTitolo8.MouseDown, BtTitolo9.MouseDown, BtTitolo10.MouseDown,
+            BtTitolo11.MouseDown, BtTitolo12.MouseDown, BtTitolo13.MouseDown, BtTitolo14.MouseDown, BtTitolo15.MouseDown, BtTitolo16.MouseDown, BtTitolo17.MouseDown, BtTitolo18.MouseDown, BtTitolo19.MouseDown
+        GestisciBottone(e, CInt(CType(sender, Button).Name.Replace("BtTitolo", "")))
+    End Sub
+
     'Dynamic button click handler
     Private Async Sub GestisciBottone(e As MouseEventArgs, numero As Integer)
 

@@ -16,7 +16,7 @@ Namespace Microsoft.Web.WebView2.WinForms
     Public Class WebView2
         Inherits Control
 
-        Friend ReadOnly Page As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Fill}
+        Friend ReadOnly Page As New TextBox With {.Multiline = True, .AutoSize = False, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Fill}
         Private ReadOnly baseFontSize As Single
         Private core As CoreWebView2
         Private zoom As Double = 1.0
@@ -72,6 +72,7 @@ Namespace Microsoft.Web.WebView2.WinForms
             Set(value As Double)
                 zoom = value
                 Page.Font = New Font(Page.Font.FontFamily, CSng(baseFontSize * value))
+                PerformLayout()
             End Set
         End Property
     End Class
@@ -98,7 +99,12 @@ Namespace Microsoft.Web.WebView2.Core
 
         Friend Property Source As Uri = New Uri("about:blank")
 
+        ' Going again to the page shown loads it again without a new history entry.
         Public Sub Navigate(uri As String)
+            If position >= 0 AndAlso history(position) = uri Then
+                Load(uri)
+                Return
+            End If
             history.RemoveRange(position + 1, history.Count - position - 1)
             history.Add(uri)
             position = history.Count - 1

@@ -48,7 +48,9 @@ Public Module Ui
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
-            Dialogs.Add(dialog.Text & ": " & String.Join(" | ", AllControls(dialog).Select(Function(c) c.Text)))
+            ' A message box keeps its message in a field of its own.
+            Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog)
+            Dialogs.Add(dialog.Text & ": " & message & " | " & String.Join(" | ", AllControls(dialog).Select(Function(c) c.Text)))
             Dim answer As String = If(Answers.Count > 0, Answers.Dequeue(), "OK")
             Dim buttons = AllControls(dialog).OfType(Of Button)()
             Dim box = AllControls(dialog).OfType(Of TextBox)().FirstOrDefault()
@@ -98,22 +100,55 @@ Public Module Ui
         Return form.Controls.OfType(Of WebView2)().Single()
     End Function
 
+    ' Pages served on this machine by the tests, by path.
+    Public ReadOnly Pages As New ConcurrentDictionary(Of String, String)
+    Private server As Net.HttpListener
+
+    ' Serves the page and gives its address.
+    Public Function Serve(html As String) As String
+        If server Is Nothing Then
+            server = New Net.HttpListener()
+            server.Prefixes.Add("http://127.0.0.1:47813/")
+            server.Start()
+            Dim loop0 As New Thread(Sub()
+                                        While True
+                                            Dim context = server.GetContext()
+                                            Dim body = Text.Encoding.UTF8.GetBytes(If(Pages.TryGetValue(context.Request.Url.AbsolutePath, html), html, ""))
+                                            context.Response.OutputStream.Write(body, 0, body.Length)
+                                            context.Response.Close()
+                                        End While
+                                    End Sub) With {.IsBackground = True}
+            loop0.Start()
+        End If
+        Dim page = "/" & Guid.NewGuid().ToString("N") & ".html"
+        Pages(page) = html
+        Return "http://127.0.0.1:47813" & page
+    End Function
+
     ' Loads a page through the navigate box and GO, and waits until the browser shows it.
     Public Sub OpenPage(form As Form1, html As String)
-        Dim page = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".html")
-        File.WriteAllText(page, html)
-        form.ComboBox1.Text = New Uri(page).AbsoluteUri
+        Dim url = Serve(html)
+        form.ComboBox1.Text = url
         form.Button10.PerformClick()
-        Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = New Uri(page).AbsoluteUri AndAlso Browser(form).Controls(0).Text <> ""))
-        WaitUntil(Function() False, 0.3)
+        Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = url AndAlso Browser(form).Controls(0).Text <> ""))
+        WaitUntil(Function() False, 0.5)
     End Sub
 
     ' What a user's double-click on the first place the page shows the word does.
     Public Sub DoubleClickWord(form As Form1, word As String)
         Dim page As TextBox = Browser(form).Controls.OfType(Of TextBox)().Single()
         page.SelectionStart = page.Text.IndexOf(word)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(page, {EventArgs.Empty})
+        Raise(page, "OnDoubleClick", EventArgs.Empty)
     End Sub
+
+    ' What the window system does for a mouse event on the control, such as "OnClick".
+    Public Sub Raise(target As Control, method As String, args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
+    Public Function PrivateField(form As Form1, name As String) As Object
+        Return GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
 End Module
 
 ' The radio stand-in (stubs/radio.sh) on a port of the test's own; Lines has what it printed.

@@ -1,0 +1,174 @@
+Imports Settings = DxClusterClick.My.MySettings
+
+' The buttons, menu items and choices of Form1, each doing what its label says.
+Public Class ControlsTests
+
+    Private Function PageOf(form As Form1) As String
+        Return Browser(form).Controls(0).Text
+    End Function
+
+    <Fact>
+    Sub NavigationButtonsAndZoom()
+        Run(Sub()
+                Dim form = StartProgram()
+                OpenPage(form, "<p>first</p>")
+                OpenPage(form, "<p>second</p>")
+                ' GO passes through about:blank, one more page to go back and forward over.
+                form.Button2.PerformClick()
+                form.Button2.PerformClick()
+                Assert.True(WaitUntil(Function() PageOf(form) = "first"))
+                form.Button11.PerformClick()
+                form.Button11.PerformClick()
+                Assert.True(WaitUntil(Function() PageOf(form) = "second"))
+                Pages(Browser(form).Source.AbsolutePath) = "<p>changed</p>"
+                form.Button14.PerformClick()
+                Assert.True(WaitUntil(Function() PageOf(form) = "changed"))
+                form.btnZoomIn.PerformClick()
+                Assert.Equal(1.1, Browser(form).ZoomFactor, 3)
+                form.btnZoomOut.PerformClick()
+                form.btnZoomOut.PerformClick()
+                Assert.Equal(0.9, Browser(form).ZoomFactor, 3)
+                form.Button13.PerformClick()
+                Assert.Equal("", form.ComboBox1.Text)
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub LinkButtonOpensItsLinkAndRightClickEditsIt()
+        Run(Sub()
+                Settings.Default("BtLink5") = "http://127.0.0.1:9/five"
+                Dim form = StartProgram()
+                Raise(form.BtTitolo5, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = "http://127.0.0.1:9/five"))
+                Answers.Enqueue("MYCLUB")
+                Answers.Enqueue("http://127.0.0.1:9/club")
+                Raise(form.BtTitolo5, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                Assert.True(WaitUntil(Function() Dialogs.Any(Function(d) d.Contains("button 5 updated"))))
+                Assert.Equal("MYCLUB", form.BtTitolo5.Text)
+                Assert.Equal({"MYCLUB", "http://127.0.0.1:9/club"}, {Settings.Default("BtTitolo5"), Settings.Default("BtLink5")})
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub MenuItemsOpenHistoryShowVersionAndRestart()
+        Run(Sub()
+                Dim form = StartProgram()
+                form.ToolStripMenuItem8.PerformClick()
+                Assert.Equal("https://www.hamsoftware.example/dxclusterclick/history.htm", Browser(form).Source.AbsoluteUri)
+                form.ToolStripMenuItem9.PerformClick()
+                Assert.Contains(Dialogs, Function(d) d.Contains("DxClusterClick v2.18"))
+                ' Here, in the tests' own application domain, Restart refuses to start the runner again.
+                Dim refused = Assert.Throws(Of NotSupportedException)(Sub() form.RESTARTAPPToolStripMenuItem.PerformClick())
+                Assert.Contains("Restart", refused.Message)
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub EditWeblinkOpensItsFileInNotepad()
+        Run(Sub()
+                Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+                Dim opened = Path.Combine(folder, "opened")
+                File.WriteAllText(Path.Combine(folder, "notepad.exe"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
+                Process.Start("chmod", "+x " & Path.Combine(folder, "notepad.exe")).WaitForExit()
+                Dim path0 = Environment.GetEnvironmentVariable("PATH")
+                Environment.SetEnvironmentVariable("PATH", folder & ":" & path0)
+                Dim form = StartProgram()
+                Try
+                    form.ToolStripMenuItem4.PerformClick()
+                    Assert.True(WaitUntil(Function() File.Exists(opened)))
+                Finally
+                    Environment.SetEnvironmentVariable("PATH", path0)
+                End Try
+                Assert.Equal(IniFile("DxClusterClick_web.ini"), File.ReadAllText(opened).Trim())
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ResetsWriteTheDefaultsOnlyWhenConfirmed()
+        Run(Sub()
+                File.WriteAllText(IniFile("mode.ini"), "[HF]" & vbLf & "14.000-14.350=AM" & vbLf)
+                File.WriteAllText(IniFile("DxClusterClick_web.ini"), "Mine=http://127.0.0.1:9/mine" & vbLf)
+                Dim form = StartProgram()
+                Answers.Enqueue("No")
+                form.RESETToolStripMenuItem.PerformClick()
+                Assert.Contains("=AM", File.ReadAllText(IniFile("mode.ini")))
+                Answers.Enqueue("Yes")
+                form.RESETToolStripMenuItem.PerformClick()
+                Assert.Contains("14.099-14.350=USB", File.ReadAllText(IniFile("mode.ini")))
+                Answers.Enqueue("Yes")
+                form.RESETToolStripMenuItem1.PerformClick()
+                Dim titles = form.WEBLINKToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)().Select(Function(i) i.Text)
+                Assert.Contains("DxSummit", titles)
+                Assert.DoesNotContain("Mine", titles)
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ComChoiceIsRefusedUnderOmniRigAndClosesThePortOtherwise()
+        Run(Sub()
+                Dim form = StartProgram()
+                Using radio As New Radio()
+                    radio.Connect(form, "KENWOOD")
+                    form.cmbBaudRate.SelectedItem = "9600"
+                    Assert.Equal(Drawing.Color.Red, form.LblComBaud.ForeColor)
+                    Assert.Equal("(" & radio.Port & "/9600)", form.LblComBaud.Text)
+                    form.btnConfiguraCOM.PerformClick()
+                    Assert.Equal(Drawing.Color.Lime, form.LblComBaud.ForeColor)
+                    Assert.Equal(9600, Settings.Default.BaudRate)
+
+                    form.CmbRadio.SelectedItem = "OMNIRIG1"
+                    Dialogs.Clear()
+                    form.cmbBaudRate.SelectedItem = "4800"
+                    Assert.Contains(Dialogs, Function(d) d.Contains("NOT IN USE WITH OMNIRIG"))
+                    Assert.Equal("9600", form.cmbBaudRate.SelectedItem)
+                    Assert.Equal(radio.Port, form.cmbComPort.SelectedItem)
+                End Using
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub OnTopStaysOffWhileUnregistered()
+        Run(Sub()
+                Dim form = StartProgram()
+                Assert.False(form.TopMost)
+                Raise(form.ChkOnTop, "OnClick", EventArgs.Empty)
+                Assert.False(form.ChkOnTop.Checked)
+                Assert.False(form.TopMost)
+                Assert.False(Settings.Default.ChkOnTop)
+                Assert.Contains(Dialogs, Function(d) d.Contains("REGISTER"))
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ClosingReleasesOmniRig()
+        Run(Sub()
+                Dim form = StartProgram()
+                form.CmbRadio.SelectedItem = "OMNIRIG1"
+                Assert.NotNull(PrivateField(form, "ActiveRig"))
+                form.Close()
+                Assert.Null(PrivateField(form, "ActiveRig"))
+                Assert.Null(PrivateField(form, "_OmniRigEngine"))
+                CloseProgram(form)
+            End Sub)
+    End Sub
+    ' Closing saves the settings; read back, they are as they were, those at their default too.
+    <Fact>
+    Sub SettingsAreSavedOnClosingAndReadBack()
+        Run(Sub()
+                Dim form = StartProgram()
+                form.TextBox2.Text = "A5"
+                CloseProgram(form)
+                Settings.Default.Reload()
+                Assert.Equal("A5", Settings.Default.TextBox2)
+                Assert.Equal(Settings.Default.Properties("BtLink19").DefaultValue, Settings.Default.BtLink19)
+                Assert.Equal(CStr(Settings.Default.Properties("WindowIsMaximized").DefaultValue), CStr(Settings.Default.WindowIsMaximized))
+            End Sub)
+    End Sub
+End Class
