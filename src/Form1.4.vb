@@ -6,6 +6,60 @@ Partial Public Class Form1
 
     'Richiesto da Progettazione Windows Form
 
+    Private Sub BACKUPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BACKUPToolStripMenuItem.Click
+        FaiBackup()
+    End Sub
+
+    Private Sub RESTOREToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESTOREToolStripMenuItem.Click
+        FaiRestore()
+    End Sub
+
+    ' Writes what FaiRestore reads: the two ini files and one "Key=Value" line for each key it applies.
+    Private Sub FaiBackup()
+        Dim backupFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "dxclusterclick_backup")
+
+        Try
+            Directory.CreateDirectory(backupFolder)
+            File.Copy(PercorsoIni("mode.ini"), Path.Combine(backupFolder, "mode.ini"), True)
+            File.Copy(PercorsoIni("DxClusterClick_web.ini"), Path.Combine(backupFolder, "dxclusterclick_web.ini"), True)
+
+            ' Le impostazioni attuali
+            SalvaImpostazioni()
+            Dim keys As New List(Of String) From {"ComPort", "BaudRate", "WindowLocationX", "WindowLocationY", "WindowWidth", "WindowHeight",
+                "CmbRadio", "CmbMode", "ChkOnTop", "ChkResize", "SavedUrl", "TextBox2"}
+            For numero As Integer = 1 To 19
+                keys.Add("BtTitolo" & numero)
+                keys.Add("BtLink" & numero)
+            Next
+            File.WriteAllLines(Path.Combine(backupFolder, "settings_backup.txt"), keys.Select(Function(key) key & "=" & CStr(My.Settings(key))))
+
+            MessageBox.Show("Backup completed successfully in " & backupFolder, "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("An error occurred during backup:" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    ' The ini files of the old layout, beside the program, which this version no longer reads.
+    Private Sub DELETEOLDCONFIGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DELETEOLDCONFIGToolStripMenuItem.Click
+        If MessageBox.Show("Delete the OLD CONFIG files (mode.ini and DxClusterClick_web.ini) in the program folder? Please make your backup!", "DELETE OLD CONFIG", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.No Then
+            Return
+        End If
+
+        Dim exeDir As String = Path.GetDirectoryName(Application.ExecutablePath)
+        Dim deleted As New List(Of String)
+        Try
+            For Each fileName As String In {"mode.ini", "DxClusterClick_web.ini"}
+                If File.Exists(Path.Combine(exeDir, fileName)) Then
+                    File.Delete(Path.Combine(exeDir, fileName))
+                    deleted.Add(fileName)
+                End If
+            Next
+            MessageBox.Show(If(deleted.Count > 0, "Deleted: " & String.Join(", ", deleted), "No old config to delete."), "DELETE OLD CONFIG", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Error deleting the old config: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     Private Sub FaiRestore()
         Dim backupFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "dxclusterclick_backup")
 
@@ -21,9 +75,9 @@ Partial Public Class Form1
         End If
 
         Try
-            ' Ripristina i file principali
-            File.Copy(Path.Combine(backupFolder, "mode.ini"), "mode.ini", True)
-            File.Copy(Path.Combine(backupFolder, "dxclusterclick_web.ini"), "dxclusterclick_web.ini", True)
+            ' Ripristina i file principali, dove il programma li legge
+            File.Copy(Path.Combine(backupFolder, "mode.ini"), PercorsoIni("mode.ini"), True)
+            File.Copy(Path.Combine(backupFolder, "dxclusterclick_web.ini"), PercorsoIni("DxClusterClick_web.ini"), True)
 
             ' Ripristina le impostazioni
             Dim settingsFile As String = Path.Combine(backupFolder, "settings_backup.txt")
@@ -65,12 +119,13 @@ Partial Public Class Form1
                             Case "ChkResize"
                                 My.Settings.ChkResize = Boolean.Parse(value)
                             Case "SavedUrl"
-                                ' This replaces the whole list rather than merging. An empty value
+                                ' This replaces the whole list rather than merging: CaricaImpostazioni
+                                ' below fills the emptied list from the setting. An empty value
                                 ' leaves one empty item.
                                 ComboBox1.Items.Clear()
-                                ComboBox1.Items.AddRange(value.Split("|"c)) ' Ripristina l'elenco completo dei link
+                                My.Settings.SavedUrl = value ' Ripristina l'elenco completo dei link
                             Case "TextBox2"
-                                TextBox2.Text = value ' Ripristina il Build Number
+                                My.Settings.TextBox2 = value ' Ripristina il Build Number
                             Case Else
                                 ' Gestione dinamica di BtTitolo## e BtLink##
                                 If key.StartsWith("BtTitolo") Then
@@ -121,11 +176,14 @@ Partial Public Class Form1
             ' Salva le impostazioni ripristinate
             My.Settings.Save()
 
-            ' Salva e ricarica le impostazioni
-            SalvaImpostazioni()
-            ' The restart below reloads the form, so the restored values take effect on the next
-            ' start.
+            ' Applica le impostazioni ripristinate alla finestra e ai controlli: the restart below
+            ' closes the form, which saves them from there, so they take effect on the next start.
+            RipristinaFinestra()
+            isRestoring = True
             CaricaImpostazioni()
+            isRestoring = False
+            ' OnTop stays off while the program is not registered, as at start.
+            If ConfermaSeriale = 0 Then ChkOnTop.Checked = False
 
             ' This is shown before Application.Restart, which closes the forms.
             MessageBox.Show("Restore completed successfully.", "Restore", MessageBoxButtons.OK, MessageBoxIcon.Information)

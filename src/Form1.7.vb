@@ -146,7 +146,7 @@ Partial Public Class Form1
         Dim fileNames = {"mode.ini", "DxClusterClick_web.ini"}
 
         ' Personal is the user's Documents folder.
-        Dim dirPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "DXCLUSTERCLICK")
+        Dim dirPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "dxclusterclick")
         If Not Directory.Exists(dirPath) Then
             Directory.CreateDirectory(dirPath)
         End If

@@ -134,6 +134,10 @@ Public Module Ui
         WaitUntil(Function() False, 0.5)
     End Sub
 
+    Public Function StubPath(name As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", name)
+    End Function
+
     ' What a user's double-click on the first place the page shows the word does.
     Public Sub DoubleClickWord(form As Form1, word As String)
         Dim page As TextBox = Browser(form).Controls.OfType(Of TextBox)().Single()
@@ -158,8 +162,7 @@ Public Class Radio
     Public ReadOnly Lines As New BlockingCollection(Of String)
 
     Public Sub New()
-        Dim script = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "radio.sh")
-        Dim radio = Process.Start(New ProcessStartInfo("bash", script & " " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim radio = Process.Start(New ProcessStartInfo("bash", StubPath("radio.sh") & " " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler radio.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Add(e.Data)
         radio.BeginOutputReadLine()
         Assert.True(WaitUntil(Function() File.Exists(Port)))
@@ -183,5 +186,35 @@ Public Class Radio
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Process.Start("pkill", "-f " & Port).WaitForExit()
+    End Sub
+End Class
+
+' The web server stand-in (stubs/webserver/serve.sh), serving a folder of the test's own.
+Public Class WebServer
+    Implements IDisposable
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+    Private ReadOnly server As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Folder, "dxclusterclick", "dxclusterclick"))
+        server = Process.Start(New ProcessStartInfo("bash", StubPath("webserver/serve.sh") & " " & Folder) With {.UseShellExecute = False})
+        Assert.True(WaitUntil(Function()
+                                  Try
+                                      Using New Net.Sockets.TcpClient("127.0.0.1", 443)
+                                      End Using
+                                      Return True
+                                  Catch ex As Exception
+                                      Return False
+                                  End Try
+                              End Function, 30))
+    End Sub
+
+    Public Sub Write(file0 As String, text As String)
+        File.WriteAllText(Path.Combine(Folder, file0), text)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Kill()
+        server.WaitForExit()
     End Sub
 End Class
