@@ -108,25 +108,25 @@ DX-World=https://www.dx-world.net/
         End Try
     End Sub
 
-    Private Sub RESETToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESETToolStripMenuItem.Click
-        If MessageBox.Show("Reset the mode.ini file to DEFAULT?", "RESET <mode.ini>", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            Try
-                ScriviIniDefault("mode.ini", ModeIniDefault)
-            Catch ex As Exception
-                MessageBox.Show("Error mode.ini: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End Try
+    ' After a Yes, writes the default over the ini file; True when confirmed.
+    Private Function ResetIniFile(fileName As String, content As String) As Boolean
+        If MessageBox.Show("Reset the " & fileName & " file to DEFAULT?", "RESET <" & fileName & ">", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+            Return False
         End If
+        Try
+            ScriviIniDefault(fileName, content)
+        Catch ex As Exception
+            MessageBox.Show("Error " & fileName & ": " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        Return True
+    End Function
+
+    Private Sub RESETToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESETToolStripMenuItem.Click
+        ResetIniFile("mode.ini", ModeIniDefault)
     End Sub
 
     Private Sub RESETToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RESETToolStripMenuItem1.Click
-        If MessageBox.Show("Reset the DxClusterClick_web.ini file to DEFAULT?", "RESET <WEBLINK>", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-            Try
-                ScriviIniDefault("DxClusterClick_web.ini", WebIniDefault)
-            Catch ex As Exception
-                MessageBox.Show("Error DxClusterClick_web.ini: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End Try
-            PopulateWebLinksMenu()
-        End If
+        If ResetIniFile("DxClusterClick_web.ini", WebIniDefault) Then PopulateWebLinksMenu()
     End Sub
 
 End Class

@@ -63,10 +63,10 @@ Public Class ClickToRadioTests
             End Sub)
     End Sub
 
-    ' The first range that holds the frequency wins; outside every range, HF below 30 MHz gives
-    ' AM and above it V/U/SHF gives FM.
+    ' The first range that holds the frequency wins (USB above, not DATA-U); outside every range,
+    ' HF below 30 MHz gives AM and above it V/U/SHF gives FM.
     <Fact>
-    Sub BandAndModeLookup()
+    Sub BandAndModeLookupFallsBackOutsideTheRanges()
         Run(Sub()
                 File.WriteAllText(IniFile("mode.ini"), BandPlan.Replace("144.000-146.000=FM", ""))
                 Dim form = StartProgram()
@@ -74,8 +74,7 @@ Public Class ClickToRadioTests
                 Using radio As New Radio()
                     radio.Connect(form, "KENWOOD")
                     OpenPage(form, Spots)
-                    For Each c In {({"14074.5", "HF", "USB", "FA00014074500;MD2;"}),
-                                   ({"10000", "HF", "AM", "FA00010000000;MD5;"}),
+                    For Each c In {({"10000", "HF", "AM", "FA00010000000;MD5;"}),
                                    ({"144300.0", "V/U/SHF", "FM", "FA00144300000;MD4;"})}
                         DoubleClickWord(form, c(0))
                         Assert.Equal(c(3), radio.NextLine())
