@@ -121,7 +121,7 @@ Partial Public Class Form1
                             Case "SavedUrl"
                                 ' This replaces the whole list rather than merging: CaricaImpostazioni
                                 ' below fills the emptied list from the setting. An empty value
-                                ' leaves one empty item.
+                                ' leaves the list empty.
                                 ComboBox1.Items.Clear()
                                 My.Settings.SavedUrl = value ' Ripristina l'elenco completo dei link
                             Case "TextBox2"
