@@ -101,13 +101,11 @@ Namespace Microsoft.Web.WebView2.Core
 
         ' Going again to the page shown loads it again without a new history entry.
         Public Sub Navigate(uri As String)
-            If position >= 0 AndAlso history(position) = uri Then
-                Load(uri)
-                Return
+            If position < 0 OrElse history(position) <> uri Then
+                history.RemoveRange(position + 1, history.Count - position - 1)
+                history.Add(uri)
+                position = history.Count - 1
             End If
-            history.RemoveRange(position + 1, history.Count - position - 1)
-            history.Add(uri)
-            position = history.Count - 1
             Load(uri)
         End Sub
 
@@ -124,10 +122,11 @@ Namespace Microsoft.Web.WebView2.Core
 
         ' The page is fetched in the background; only the newest navigation is shown, on the UI thread.
         Private Sub Load(uri As String)
-            Source = New Uri(uri)
+            Dim target As New Uri(uri)
+            Source = target
             navigation += 1
             Dim current As Integer = navigation
-            Task.Run(Function() Fetch(Source)).ContinueWith(
+            Task.Run(Function() Fetch(target)).ContinueWith(
                 Sub(t)
                     If current <> navigation Then Return
                     scriptRan = False
