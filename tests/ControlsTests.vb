@@ -2,6 +2,8 @@ Imports Settings = DxClusterClick.My.MySettings
 
 ' The buttons, menu items and choices of Form1, each doing what its label says.
 Public Class ControlsTests
+    Private Declare Function dup Lib "libc" (fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (fd As Integer, fd2 As Integer) As Integer
 
     Private Function PageOf(form As Form1) As String
         Return Browser(form).Controls(0).Text
@@ -30,6 +32,28 @@ Public Class ControlsTests
                 Assert.Equal(0.9, Browser(form).ZoomFactor, 3)
                 form.Button13.PerformClick()
                 Assert.Equal("", form.ComboBox1.Text)
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    ' A left click on the form's own background hands the window drag to Windows: the user32 stand-in
+    ' prints the calls on standard output, read here from a file.
+    <Fact>
+    Sub LeftClickOnBackgroundStartsTheWindowDrag()
+        Run(Sub()
+                Dim form = StartProgram()
+                Dim printed = Path.GetTempFileName()
+                Using output = File.OpenWrite(printed)
+                    Dim saved = dup(1)
+                    dup2(output.SafeFileHandle.DangerousGetHandle().ToInt32(), 1)
+                    Try
+                        Raise(form, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                    Finally
+                        dup2(saved, 1)
+                    End Try
+                End Using
+                Assert.Equal("user32: ReleaseCapture" & vbLf & "user32: SendMessage " & form.Handle.ToInt64() & " &H112 &HF012 0" & vbLf, File.ReadAllText(printed))
+                Assert.True(form.Visible)
                 CloseProgram(form)
             End Sub)
     End Sub
