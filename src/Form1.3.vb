@@ -49,7 +49,9 @@ Partial Public Class Form1
             End If
         Next
 
-        My.Settings.ultimaPagina = ComboBox1.Text
+        ' The page the browser shows, not the box's text, which may hold an address it refused.
+        ' With no browser (DELETE WEB CACHE drops it before closing) or no page yet, it stays as saved.
+        If webView?.Source IsNot Nothing Then My.Settings.ultimaPagina = webView.Source.ToString()
         My.Settings.Save()
     End Sub
 
@@ -493,11 +495,7 @@ Partial Public Class Form1
             Dim urlToLoad As String = ComboBox1.Text.Trim()
             If String.IsNullOrWhiteSpace(urlToLoad) Then Exit Sub
             If urlToLoad.Equals("about:blank", StringComparison.OrdinalIgnoreCase) Then Exit Sub
-            If Not urlToLoad.StartsWith("http://", StringComparison.OrdinalIgnoreCase) AndAlso
-           Not urlToLoad.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
-                ' A missing scheme is added. CheckBox1 chooses http over https.
-                urlToLoad = If(CheckBox1.Checked, "http://" & urlToLoad, "https://" & urlToLoad)
-            End If
+            urlToLoad = ConSchema(urlToLoad)
             ComboBox1.Text = urlToLoad
             If webView IsNot Nothing AndAlso webView.CoreWebView2 IsNot Nothing Then
                 Try
@@ -513,6 +511,16 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
     End Sub
+
+    ' The address as typed or chosen, with http:// or https:// in front when it has neither.
+    Private Function ConSchema(urlToLoad As String) As String
+        If Not urlToLoad.StartsWith("http://", StringComparison.OrdinalIgnoreCase) AndAlso
+       Not urlToLoad.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then
+            ' A missing scheme is added. CheckBox1 chooses http over https.
+            urlToLoad = If(CheckBox1.Checked, "http://" & urlToLoad, "https://" & urlToLoad)
+        End If
+        Return urlToLoad
+    End Function
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' about:blank is dropped from the history before navigating.

@@ -274,7 +274,7 @@ document.addEventListener('dblclick', e => {
         If Not String.IsNullOrWhiteSpace(Es) Then
 
             Try
-                Dim targetUri As New Uri(Es)
+                Dim targetUri As New Uri(ConSchema(Es))
 
                 If webView IsNot Nothing AndAlso webView.CoreWebView2 IsNot Nothing Then
                     ' The target always loads after about:blank and a 300 ms pause. The pause is

@@ -36,6 +36,47 @@ Public Class ControlsTests
             End Sub)
     End Sub
 
+    ' GO and Enter give a typed address without http:// or https:// the scheme that "Force links
+    ' http://" chooses.
+    <Fact>
+    Sub TypedAddressWithoutSchemeGetsOne()
+        Run(Sub()
+                Dim form = StartProgram()
+                Dim url = Serve("<p>typed</p>")
+                form.CheckBox1.Checked = True
+                form.ComboBox1.Text = url.Replace("http://", "")
+                Raise(form.ComboBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.True(WaitUntil(Function() PageOf(form) = "typed"))
+                Assert.Equal(url, form.ComboBox1.Text)
+                form.CheckBox1.Checked = False
+                form.ComboBox1.Text = "127.0.0.1:9/page"
+                form.Button10.PerformClick()
+                Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = "https://127.0.0.1:9/page"))
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
+    ' An address GO refused is not saved as the last page: the next start opens the page shown
+    ' before it and goes on to the registration notice, the dialog and the nag's timer.
+    <Fact>
+    Sub RefusedAddressIsNotWhatTheNextStartOpens()
+        Run(Sub()
+                Dim form = StartProgram()
+                OpenPage(form, "<p>shown</p>")
+                Dim shown = Browser(form).Source
+                form.ComboBox1.Text = "a b"
+                form.Button10.PerformClick()
+                Assert.Contains(Dialogs, Function(d) d.Contains("URL non valido"))
+                CloseProgram(form)
+                form = StartProgram()
+                Assert.Contains(AtStart, Function(d) d.Contains("APP NOT REGISTERED"))
+                Assert.Contains(AtStart, Function(d) d.StartsWith("REGISTER:"))
+                Assert.Equal(shown, Browser(form).Source)
+                Assert.True(form.Timer1.Enabled)
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
     ' A left click on the form's own background hands the window drag to Windows: the user32 stand-in
     ' prints the calls on standard output, read here from a file.
     <Fact>

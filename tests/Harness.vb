@@ -81,12 +81,18 @@ Public Module Ui
         Return Path.Combine(folder, name)
     End Function
 
+    ' The dialogs of the last start.
+    Public ReadOnly AtStart As New List(Of String)
+
     ' Starts Form1 as the program does, as its default instance, with its start-up dialogs answered.
     Public Function StartProgram() As Form1
         Global.DxClusterClick.My.MyProject.Forms.Form1 = Nothing
         Dim form As Form1 = Global.DxClusterClick.My.MyProject.Forms.Form1
+        Dialogs.Clear()
         form.Show()
         Assert.True(WaitUntil(Function() Not form.Label1.Visible))
+        AtStart.Clear()
+        AtStart.AddRange(Dialogs)
         Dialogs.Clear()
         Return form
     End Function
