@@ -77,6 +77,35 @@ Public Class ControlsTests
             End Sub)
     End Sub
 
+    ' TRANSLATE opens the page shown through the translation address, into the user interface's
+    ' language; an address that is not well formed is refused.
+    <Fact>
+    Sub TranslateOpensThePageShownTranslated()
+        Run(Sub()
+                Dim form = StartProgram()
+                OpenPage(form, "<p>da tradurre</p>")
+                Dim page = Browser(form).Source
+                ' An empty history: Mono's ComboBox loses its index when about:blank is dropped from
+                ' the list as an entry is selected (MONO-NOTES), and the saved history may hold it.
+                form.ComboBox1.Items.Clear()
+                form.ComboBox1.Text = "a b"
+                form.Button15.PerformClick()
+                Assert.Contains(Dialogs, Function(d) d.Contains("L'indirizzo da tradurre non è valido."))
+                Assert.Equal(page, Browser(form).Source)
+                form.ComboBox1.Text = page.AbsoluteUri
+                Dim language = Threading.Thread.CurrentThread.CurrentUICulture
+                Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("it-IT")
+                Try
+                    form.Button15.PerformClick()
+                Finally
+                    Threading.Thread.CurrentThread.CurrentUICulture = language
+                End Try
+                Dim translated = "https://translate.google.com/translate?sl=auto&tl=it&u=http%3A%2F%2F127.0.0.1%3A47813" & page.AbsolutePath.Replace("/", "%2F")
+                Assert.Equal({translated, translated}, {Browser(form).Source.AbsoluteUri, form.ComboBox1.Text})
+                CloseProgram(form)
+            End Sub)
+    End Sub
+
     ' A left click on the form's own background hands the window drag to Windows: the user32 stand-in
     ' prints the calls on standard output, read here from a file.
     <Fact>

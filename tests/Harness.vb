@@ -46,8 +46,11 @@ Public Module Ui
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ' Only the top dialog is answered, and its button is pressed after the tick: Mono does not tick
+    ' a timer again inside its own tick, where a dialog that the button opens would wait for ever.
+    ' An exception from the button (Application.Restart here) goes to Dialogs.
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
-        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+        For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).Reverse().Take(1)
             ' A message box keeps its message in a field of its own.
             Dim message = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog)
             Dialogs.Add(dialog.Text & ": " & message & " | " & String.Join(" | ", AllControls(dialog).Select(Function(c) c.Text)))
@@ -59,7 +62,13 @@ Public Module Ui
                 box.Text = answer
                 pressed = buttons.First(Function(b) b.Text = "OK")
             End If
-            If pressed IsNot Nothing Then pressed.PerformClick() Else dialog.Close()
+            dialog.BeginInvoke(Sub()
+                                   Try
+                                       If pressed IsNot Nothing Then pressed.PerformClick() Else dialog.Close()
+                                   Catch ex As Exception
+                                       Dialogs.Add(ex.GetType().Name & ": " & ex.Message)
+                                   End Try
+                               End Sub)
         Next
     End Sub
 
@@ -97,9 +106,12 @@ Public Module Ui
         Return form
     End Function
 
+    ' The REGISTER dialog goes too: Mono does not dispose the message boxes it showed, and left to the
+    ' finalizers at the end of the run they fail the runner.
     Public Sub CloseProgram(form As Form1)
         form.Close()
         Global.DxClusterClick.My.MyProject.Forms.Form1 = Nothing
+        Global.DxClusterClick.My.MyProject.Forms.Form2 = Nothing
     End Sub
 
     Public Function Browser(form As Form1) As WebView2
@@ -151,9 +163,10 @@ Public Module Ui
         Raise(page, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
-    ' What the window system does for a mouse event on the control, such as "OnClick".
-    Public Sub Raise(target As Control, method As String, args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    ' What the window system does for a mouse event on the control, such as "OnClick", or for a
+    ' timer's "OnTick".
+    Public Sub Raise(target As Object, method As String, args As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
     End Sub
 
     Public Function PrivateField(form As Form1, name As String) As Object
