@@ -23,7 +23,7 @@ Partial Public Class Form1
                     FormatoNumerico = "000000000"
                 Case "YAESU 8chr"
                     l = 8
-                    FrequenzaRadio = 999999.999
+                    FrequenzaRadio = 99999.999
                     FormatoNumerico = "000000000"
                 Case "ELECRAFT", "KENWOOD", "SDR"
                     l = 11

@@ -58,6 +58,12 @@ Public Class ClickToRadioTests
                     Assert.Equal("*** FREQ <OUT OF RANGE> ***", form.LblFreq2.Text)
                     DoubleClickWord(form, "7009.0")
                     Assert.Equal("FA007009000;MD03;", radio.NextLine())
+                    ' Eight digits end below 100 MHz.
+                    form.CmbRadio.SelectedItem = "YAESU 8chr"
+                    DoubleClickWord(form, "144300.0")
+                    Assert.Equal("*** FREQ <OUT OF RANGE> ***", form.LblFreq2.Text)
+                    DoubleClickWord(form, "7009.0")
+                    Assert.Equal("FA07009000;MD03;", radio.NextLine())
                 End Using
                 CloseProgram(form)
             End Sub)
