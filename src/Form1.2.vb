@@ -50,9 +50,9 @@ Partial Public Class Form1
             If l = 8 Then
                 ' Converts kHz to whole Hz, dropping sub-hertz parts. For example, 14074.5 kHz
                 ' becomes 14074500, which formats as "014074500" with nine digits.
-                FrequenzaRadio = Math.Floor(FrequenzaD * 1000)
+                FrequenzaRadio = Math.Floor(CDec(FrequenzaD) * 1000)
             Else
-                FrequenzaRadio = Math.Floor(FrequenzaD * 1000)
+                FrequenzaRadio = Math.Floor(CDec(FrequenzaD) * 1000)
                 ' FrequenzaOmniRig keeps the kHz value, not the padded Hz string.
                 FrequenzaOmniRig = FrequenzaD
             End If

@@ -736,7 +736,7 @@ Partial Public Class Form1
     Public Sub MandaFrequenzaOmnirig()
         On Error Resume Next
         ' The value is multiplied by 1000 and truncated. For example, 14074.5 becomes 14074500.
-        Dim freq_align As Integer = Int(FrequenzaOmniRig * 1000)
+        Dim freq_align As Integer = Int(CDec(FrequenzaOmniRig) * 1000)
         ActiveRig.SetSimplexMode(freq_align)
 
         If CmbMode.Text <> "NONE" Then
