@@ -36,7 +36,7 @@ Partial Public Class Form1
         LblComBaud.Text = "(" & cmbComPort.Text & "/" & cmbBaudRate.Text & ")"
 
         If Not System.Windows.Forms.Screen.AllScreens.Any(Function(s) s.WorkingArea.IntersectsWith(New Rectangle(Me.Location, Me.Size))) Then
-            Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+            Me.CenterToScreen()
         End If
 
 
@@ -190,8 +190,9 @@ document.addEventListener('dblclick', e => {
 
         Try
             Dim risultato As String = Await Task.Run(Function()
-                                                         Dim client As New Net.WebClient()
-                                                         Return client.DownloadString(baseUrl)
+                                                         Using client As New Net.WebClient()
+                                                             Return client.DownloadString(baseUrl)
+                                                         End Using
                                                      End Function)
             ' Only a reply whose first character is V or v counts as a version. Any other text
             ' ends the check with no message.
