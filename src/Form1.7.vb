@@ -113,6 +113,8 @@ Partial Public Class Form1
                 My.Settings.Save()
             Else
                 MessageBox.Show("Il link non può essere 'about:blank'.", "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                AggiornaPosizioneWebView2()
+                Exit Sub
             End If
 
             ' Update the button title immediately on GUI
