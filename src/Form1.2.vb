@@ -31,7 +31,7 @@ Partial Public Class Form1
                     FormatoNumerico = "00000000000"
                 Case "OMNIRIG1", "OMNIRIG2"
                     l = 10
-                    FrequenzaRadio = 9999999.999
+                    FrequenzaRadio = 2147483.647
                     FormatoNumerico = "00000000000"
                 Case Else
                     MessageBox.Show("Please Select a valid radio!" & vbCrLf & vbCrLf &

@@ -4,7 +4,7 @@ Public Class ClickToRadioTests
     Private Const Spots As String = "<html><body><table>
 <tr><td>IK2ABC</td><td>14074.5</td><td>JA1XYZ FT8</td></tr>
 <tr><td>DL1AA</td><td>7009.0</td><td>VK2BB CW</td></tr>
-<tr><td>W1AW</td><td>10000</td><td>144300.0</td><td>1000000</td></tr>
+<tr><td>W1AW</td><td>10000</td><td>144300.0</td><td>1000000</td><td>2400000</td></tr>
 </table></body></html>"
 
     Private Const BandPlan As String = "; test plan
@@ -103,6 +103,9 @@ Public Class ClickToRadioTests
                 Console.SetOut(printed)
                 Try
                     form.CmbRadio.SelectedItem = "OMNIRIG2"
+                    ' Past what OmniRig's whole hertz hold nothing is called.
+                    DoubleClickWord(form, "2400000")
+                    Assert.Equal("*** FREQ <OUT OF RANGE> ***", form.LblFreq2.Text)
                     DoubleClickWord(form, "7009.0")
                 Finally
                     Console.SetOut(console0)
