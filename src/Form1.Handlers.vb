@@ -1,12 +1,7 @@
 Imports System.IO
 Imports System.IO.Ports
-Imports System.Net.Http
-Imports System.Runtime.InteropServices
-Imports System.Text
-Imports System.Threading
 Imports Microsoft.Web.WebView2.Core
 Imports Microsoft.Web.WebView2.WinForms
-Imports OmniRig
 
 Partial Public Class Form1
     Inherits Form

@@ -1,10 +1,4 @@
-Imports System.Drawing.Imaging.ImageAttributes
 Imports System.IO
-Imports System.IO.Ports
-Imports System.Net.Sockets
-Imports Microsoft.Web.WebView2.Core
-Imports Microsoft.Web.WebView2.WinForms
-Imports System.Windows.Forms
 Imports System.Net.Http
 
 Partial Public Class Form1

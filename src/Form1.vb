@@ -1,11 +1,7 @@
-Imports System.Diagnostics.Eventing
 Imports System.IO.Ports
-Imports System.Net.Http
-Imports System.Runtime.CompilerServices
 Imports System.Runtime.InteropServices
 Imports Microsoft.Web.WebView2.Core
 Imports Microsoft.Web.WebView2.WinForms
-Imports Microsoft.Win32
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
