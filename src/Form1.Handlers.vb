@@ -39,8 +39,7 @@ Partial Public Class Form1
         ' its name, or the settings indexer throws.
         For Each ctrl As Control In Me.Controls
             If TypeOf ctrl Is Button AndAlso ctrl.Name.StartsWith("BtTitolo") Then
-                Dim settingName As String = ctrl.Name
-                My.Settings(settingName) = CType(ctrl, Button).Text
+                My.Settings(ctrl.Name) = ctrl.Text
             End If
         Next
 
@@ -191,7 +190,7 @@ Partial Public Class Form1
             If TypeOf ctrl Is WebView2 Then Continue For
             ' Sizes come from the original values kept in the tag, so repeated resizes do not
             ' accumulate rounding.
-            If ctrl.Tag IsNot Nothing AndAlso TypeOf ctrl.Tag Is ControlTagInfo Then
+            If TypeOf ctrl.Tag Is ControlTagInfo Then
                 Dim tagInfo As ControlTagInfo = CType(ctrl.Tag, ControlTagInfo)
                 ctrl.Width = CInt(tagInfo.OriginalWidth * scaleFactor)
                 ctrl.Height = CInt(tagInfo.OriginalHeight * scaleFactor)
@@ -205,15 +204,7 @@ Partial Public Class Form1
                     If computedTop < 25 Then computedTop = 25
                     ctrl.Top = computedTop
                 End If
-                If TypeOf ctrl Is Button Then
-                    Dim btn As Button = CType(ctrl, Button)
-                    btn.Font = New Font(btn.Font.FontFamily, tagInfo.OriginalFontSize * scaleFactor, btn.Font.Style)
-                ElseIf TypeOf ctrl Is Label Then
-                    Dim lbl As Label = CType(ctrl, Label)
-                    lbl.Font = New Font(lbl.Font.FontFamily, tagInfo.OriginalFontSize * scaleFactor, lbl.Font.Style)
-                Else
-                    ctrl.Font = New Font(ctrl.Font.FontFamily, tagInfo.OriginalFontSize * scaleFactor, ctrl.Font.Style)
-                End If
+                ctrl.Font = New Font(ctrl.Font.FontFamily, tagInfo.OriginalFontSize * scaleFactor, ctrl.Font.Style)
             End If
         Next
     End Sub
@@ -271,16 +262,15 @@ Partial Public Class Form1
         End If
 
         ' Conversione della frequenza
-        Dim freqInMHz As String = CLICKFREQ
         Dim frequency As Double
         ' The text is read with commas as decimal points, leading zeros dropped and the invariant
         ' culture, then scaled to MHz. For example, "7074000" has seven characters and becomes
         ' 7.074. An eight-character string is divided by 100000 instead.
-        If Double.TryParse(freqInMHz.Replace(",", ".").TrimStart("0"c),
+        If Double.TryParse(CLICKFREQ.Replace(",", ".").TrimStart("0"c),
             Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, frequency) Then
             ' The length is taken from the raw CLICKFREQ text, so leading zeros and a comma still
             ' count toward the eight characters.
-            If freqInMHz.Length = 8 Then
+            If CLICKFREQ.Length = 8 Then
                 frequency = frequency / 100000 ' Converti per frequenze con otto cifre
             Else
                 frequency = frequency / 1000000

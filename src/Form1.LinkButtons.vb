@@ -119,14 +119,14 @@ Partial Public Class Form1
                               ' The button's name must equal the settings key; the search includes
                               ' nested containers.
                               bt = Me.Controls.Find(btName, True).FirstOrDefault()
-                              If bt IsNot Nothing AndAlso TypeOf bt Is Button Then
-                                  CType(bt, Button).Text = titoloInput
+                              If TypeOf bt Is Button Then
+                                  bt.Text = titoloInput
                               End If
                           End Sub)
             Else
                 bt = Me.Controls.Find(btName, True).FirstOrDefault()
-                If bt IsNot Nothing AndAlso TypeOf bt Is Button Then
-                    CType(bt, Button).Text = titoloInput
+                If TypeOf bt Is Button Then
+                    bt.Text = titoloInput
                 End If
             End If
 

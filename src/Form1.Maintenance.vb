@@ -147,7 +147,7 @@ Partial Public Class Form1
                                         Dim targetControl As Control = Controls.Find(controlName, True).FirstOrDefault()
 
                                         If TypeOf targetControl Is Button Then
-                                            CType(targetControl, Button).Text = value
+                                            targetControl.Text = value
                                         End If
                                     End If
 
@@ -163,7 +163,7 @@ Partial Public Class Form1
                                         Dim targetControl As Control = Controls.Find(controlName, True).FirstOrDefault()
 
                                         If TypeOf targetControl Is Button Then
-                                            CType(targetControl, Button).Tag = value
+                                            targetControl.Tag = value
                                         End If
                                     End If
                                 End If

@@ -293,18 +293,16 @@ Partial Public Class Form1
         ' exactly its name, because the settings indexer throws for unknown names.
         For Each ctrl As Control In Controls 'TITLES LABELS
             If TypeOf ctrl Is Button AndAlso ctrl.Name.StartsWith("BtTitolo") Then
-                Dim settingName As String = ctrl.Name
-                If My.Settings(settingName) IsNot Nothing Then
-                    DirectCast(ctrl, Button).Text = CStr(My.Settings(settingName))
+                If My.Settings(ctrl.Name) IsNot Nothing Then
+                    ctrl.Text = CStr(My.Settings(ctrl.Name))
                 End If
             End If
         Next
 
         For Each ctrl As Control In Controls 'links
             If TypeOf ctrl Is Button AndAlso ctrl.Name.StartsWith("BtLink") Then
-                Dim settingName As String = ctrl.Name
-                If My.Settings(settingName) IsNot Nothing Then
-                    Dim toolTipText As String = CStr(My.Settings(settingName))
+                If My.Settings(ctrl.Name) IsNot Nothing Then
+                    Dim toolTipText As String = CStr(My.Settings(ctrl.Name))
                 End If
             End If
         Next
