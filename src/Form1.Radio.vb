@@ -31,7 +31,8 @@ Partial Public Class Form1
                     FormatoNumerico = "00000000000"
                 Case "OMNIRIG1", "OMNIRIG2"
                     l = 10
-                    FrequenzaRadio = 2147483.647
+                    ' In kHz, the most whole hertz that SetSimplexMode takes as an Integer.
+                    FrequenzaRadio = Integer.MaxValue / 1000
                     FormatoNumerico = "00000000000"
                 Case Else
                     MessageBox.Show("Please Select a valid radio!" & vbCrLf & vbCrLf &
