@@ -271,11 +271,11 @@ document.addEventListener('dblclick', e => {
     End Sub
 
     Private Async Function CaricaURL() As Task
-        Dim Es As String = ComboBox1.Text.Trim()
-        If Not String.IsNullOrWhiteSpace(Es) Then
+        Dim urlToLoad As String = ComboBox1.Text.Trim()
+        If Not String.IsNullOrWhiteSpace(urlToLoad) Then
 
             Try
-                Dim targetUri As New Uri(ConSchema(Es))
+                Dim targetUri As New Uri(ConSchema(urlToLoad))
 
                 If webView IsNot Nothing AndAlso webView.CoreWebView2 IsNot Nothing Then
                     ' The target always loads after about:blank and a 300 ms pause. The pause is

@@ -4,10 +4,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub InviaFrequenza(frequenza As String)
-        Dim l As Integer
+        Dim LunghezzaFreq As Integer
         Dim FrequenzaRadio As Double
         Dim FormatoNumerico As String
-        Dim r As String = ""
+        Dim ComandoCat As String = ""
         Try
 
             ' The clicked frequency is in kHz, and either a comma or a dot is accepted as the
@@ -18,19 +18,19 @@ Partial Public Class Form1
             ' below reports that as a transmission error.
             Select Case CmbRadio.SelectedItem.ToString
                 Case "YAESU 9chr"
-                    l = 9
+                    LunghezzaFreq = 9
                     FrequenzaRadio = 999999.999
                     FormatoNumerico = "000000000"
                 Case "YAESU 8chr"
-                    l = 8
+                    LunghezzaFreq = 8
                     FrequenzaRadio = 99999.999
                     FormatoNumerico = "000000000"
                 Case "ELECRAFT", "KENWOOD", "SDR"
-                    l = 11
+                    LunghezzaFreq = 11
                     FrequenzaRadio = 99999999.999
                     FormatoNumerico = "00000000000"
                 Case "OMNIRIG1", "OMNIRIG2"
-                    l = 10
+                    LunghezzaFreq = 10
                     ' In kHz, the most whole hertz that SetSimplexMode takes as an Integer.
                     FrequenzaRadio = Integer.MaxValue / 1000
                     FormatoNumerico = "00000000000"
@@ -48,7 +48,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
-            If l = 8 Then
+            If LunghezzaFreq = 8 Then
                 ' Converts kHz to whole Hz, dropping sub-hertz parts. For example, 14074.5 kHz
                 ' becomes 14074500, which formats as "014074500" with nine digits.
                 FrequenzaRadio = Math.Floor(CDec(FrequenzaD) * 1000)
@@ -79,15 +79,15 @@ Partial Public Class Form1
 
             ' The 8-character format drops the first of the nine digits. For example, "014074500"
             ' becomes "14074500".
-            If l = 8 Then stringFreq = stringFreq.Substring(1)
+            If LunghezzaFreq = 8 Then stringFreq = stringFreq.Substring(1)
 
             ' When the radio has no command for the chosen mode, COMANDOMODE is empty and only the
             ' frequency goes out. For a Kenwood at 14074.5 kHz USB, this sends
             ' "FA00014074500;MD2;".
             If CmbMode.Text = "NONE" Then
-                r = "FA" + stringFreq + ";"
+                ComandoCat = "FA" + stringFreq + ";"
             Else
-                r = "FA" + stringFreq + ";" + COMANDOMODE
+                ComandoCat = "FA" + stringFreq + ";" + COMANDOMODE
             End If
 
             ' The port is opened on the first send with the saved port and speed at 8N1, then
@@ -98,8 +98,8 @@ Partial Public Class Form1
                 LblComBaud.ForeColor = Color.Lime
             End If
             ' WriteLine adds the port's NewLine text, "\n" by default, after the command.
-            serialPort.WriteLine(r)
-            Label2.Text = "CAT TX: <" + r + ">"
+            serialPort.WriteLine(ComandoCat)
+            Label2.Text = "CAT TX: <" + ComandoCat + ">"
 
         Catch ex As Exception
             MessageBox.Show("Transmission Error Frequency or COM port error, click OPEN or RESTART: " & ex.Message)
