@@ -99,7 +99,7 @@ Public Class ClickToRadioTests
                 form.CmbMode.SelectedItem = "AUTO"
                 OpenPage(form, Spots)
                 Dim printed As New StringWriter()
-                Dim console0 = Console.Out
+                Dim savedOutput = Console.Out
                 Console.SetOut(printed)
                 Try
                     form.CmbRadio.SelectedItem = "OMNIRIG2"
@@ -108,7 +108,7 @@ Public Class ClickToRadioTests
                     Assert.Equal("*** FREQ <OUT OF RANGE> ***", form.LblFreq2.Text)
                     DoubleClickWord(form, "7009.0")
                 Finally
-                    Console.SetOut(console0)
+                    Console.SetOut(savedOutput)
                 End Try
                 Assert.Equal("OmniRig Rig2: SetSimplexMode 7009000" & vbLf & "OmniRig Rig2: Mode 8388608" & vbLf, printed.ToString().Replace(vbCr, ""))
                 Assert.Equal("OMNIRIG CAT: <7009000> <Ref:8388608>", form.Label2.Text)

@@ -167,14 +167,14 @@ Public Class ControlsTests
                 Dim opened = Path.Combine(folder, "opened")
                 File.WriteAllText(Path.Combine(folder, "notepad.exe"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
                 Process.Start("chmod", "+x " & Path.Combine(folder, "notepad.exe")).WaitForExit()
-                Dim path0 = Environment.GetEnvironmentVariable("PATH")
-                Environment.SetEnvironmentVariable("PATH", folder & ":" & path0)
+                Dim savedPath = Environment.GetEnvironmentVariable("PATH")
+                Environment.SetEnvironmentVariable("PATH", folder & ":" & savedPath)
                 Dim form = StartProgram()
                 Try
                     form.ToolStripMenuItem4.PerformClick()
                     Assert.True(WaitUntil(Function() File.Exists(opened)))
                 Finally
-                    Environment.SetEnvironmentVariable("PATH", path0)
+                    Environment.SetEnvironmentVariable("PATH", savedPath)
                 End Try
                 Assert.Equal(IniFile("DxClusterClick_web.ini"), File.ReadAllText(opened).Trim())
                 CloseProgram(form)

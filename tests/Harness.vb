@@ -128,7 +128,7 @@ Public Module Ui
             server = New Net.HttpListener()
             server.Prefixes.Add("http://127.0.0.1:47813/")
             server.Start()
-            Dim loop0 As New Thread(Sub()
+            Dim serving As New Thread(Sub()
                                         While True
                                             Dim context = server.GetContext()
                                             Dim body = Text.Encoding.UTF8.GetBytes(If(Pages.TryGetValue(context.Request.Url.AbsolutePath, html), html, ""))
@@ -136,7 +136,7 @@ Public Module Ui
                                             context.Response.Close()
                                         End While
                                     End Sub) With {.IsBackground = True}
-            loop0.Start()
+            serving.Start()
         End If
         Dim page = "/" & Guid.NewGuid().ToString("N") & ".html"
         Pages(page) = html
@@ -228,8 +228,8 @@ Public Class WebServer
                               End Function, 30))
     End Sub
 
-    Public Sub Write(file0 As String, text As String)
-        File.WriteAllText(Path.Combine(Folder, file0), text)
+    Public Sub Write(relativePath As String, text As String)
+        File.WriteAllText(Path.Combine(Folder, relativePath), text)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
