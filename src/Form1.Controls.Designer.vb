@@ -25,29 +25,29 @@ Partial Class Form1
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents MENUToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Button10 As Button
-    Friend WithEvents HistoryNewsToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents HistoryNewsToolStripMenuItem1 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents HomePageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Wlog2000LogbookToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FAQToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents REGISTERToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents CheckUPDATEToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
     Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EDITModeIniToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
     Friend WithEvents Timer2 As Timer
     Friend WithEvents TextBox2 As TextBox
-    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents FTdxCATSplitterWebToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BtTitolo17 As Button
     Friend WithEvents Button2 As Button
     Friend WithEvents WEBLINKToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents EDITWEBLINKToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
     Friend WithEvents Button11 As Button
-    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents RESETWEBLINKToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RESETModeIniToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents FORCERESTARTAPPToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents HistoryToolStripMenuItem As ToolStripMenuItem
 End Class

@@ -53,36 +53,36 @@ Partial Class Form1
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.MENUToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HistoryNewsToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Wlog2000LogbookToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FTdxCATSplitterWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
-        Me.HistoryNewsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HomePageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FAQToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HistoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.CheckUPDATEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BANDWEBLINKUpdateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RESETToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EDITModeIniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RESETModeIniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RESETModeIniToDefaultToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RESETToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EDITWEBLINKToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RESETWEBLINKToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RESETWEBLINKToDefaultToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FORCERESTARTAPPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RESTARTAPPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BACKUPRESTOREToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
         Me.BACKUPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator11 = New System.Windows.Forms.ToolStripSeparator()
         Me.RESTOREToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator14 = New System.Windows.Forms.ToolStripSeparator()
         Me.DELETEOLDCONFIGToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator13 = New System.Windows.Forms.ToolStripSeparator()
@@ -92,7 +92,7 @@ Partial Class Form1
         Me.REGISTERToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.WEBLINKToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InfoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         CType(Me.BindingSource1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -623,7 +623,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MENUToolStripMenuItem, Me.WEBLINKToolStripMenuItem, Me.ToolStripMenuItem9})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MENUToolStripMenuItem, Me.WEBLINKToolStripMenuItem, Me.InfoToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1226, 24)
@@ -632,26 +632,26 @@ Partial Class Form1
         '
         'MENUToolStripMenuItem
         '
-        Me.MENUToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HistoryNewsToolStripMenuItem1, Me.ToolStripMenuItem3, Me.ToolStripSeparator6, Me.HistoryNewsToolStripMenuItem, Me.ToolStripMenuItem2, Me.ToolStripMenuItem8, Me.ToolStripSeparator2, Me.CheckUPDATEToolStripMenuItem, Me.ToolStripSeparator16, Me.ToolStripMenuItem12, Me.ToolStripSeparator3, Me.ToolStripMenuItem1, Me.ToolStripMenuItem6, Me.ToolStripSeparator4, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripSeparator1, Me.ToolStripMenuItem7, Me.ToolStripSeparator7, Me.ToolStripMenuItem11, Me.ToolStripSeparator10, Me.ToolStripMenuItem10, Me.ToolStripSeparator8, Me.REGISTERToolStripMenuItem, Me.ToolStripSeparator5})
+        Me.MENUToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Wlog2000LogbookToolStripMenuItem, Me.FTdxCATSplitterWebToolStripMenuItem, Me.ToolStripSeparator6, Me.HomePageToolStripMenuItem, Me.FAQToolStripMenuItem, Me.HistoryToolStripMenuItem, Me.ToolStripSeparator2, Me.CheckUPDATEToolStripMenuItem, Me.ToolStripSeparator16, Me.BANDWEBLINKUpdateToolStripMenuItem, Me.ToolStripSeparator3, Me.EDITModeIniToolStripMenuItem, Me.RESETModeIniToolStripMenuItem, Me.ToolStripSeparator4, Me.EDITWEBLINKToolStripMenuItem, Me.RESETWEBLINKToolStripMenuItem, Me.ToolStripSeparator1, Me.FORCERESTARTAPPToolStripMenuItem, Me.ToolStripSeparator7, Me.BACKUPRESTOREToolStripMenuItem, Me.ToolStripSeparator10, Me.DELETEOLDConfigOrCacheToolStripMenuItem, Me.ToolStripSeparator8, Me.REGISTERToolStripMenuItem, Me.ToolStripSeparator5})
         Me.MENUToolStripMenuItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MENUToolStripMenuItem.Name = "MENUToolStripMenuItem"
         Me.MENUToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.MENUToolStripMenuItem.Text = "MENU"
         Me.MENUToolStripMenuItem.ToolTipText = "MAIN MENU"
         '
-        'HistoryNewsToolStripMenuItem1
+        'Wlog2000LogbookToolStripMenuItem
         '
-        Me.HistoryNewsToolStripMenuItem1.Name = "HistoryNewsToolStripMenuItem1"
-        Me.HistoryNewsToolStripMenuItem1.Size = New System.Drawing.Size(318, 22)
-        Me.HistoryNewsToolStripMenuItem1.Text = "Wlog2000 Logbook"
-        Me.HistoryNewsToolStripMenuItem1.ToolTipText = "Wlog2000 LogBook Home Page"
+        Me.Wlog2000LogbookToolStripMenuItem.Name = "Wlog2000LogbookToolStripMenuItem"
+        Me.Wlog2000LogbookToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.Wlog2000LogbookToolStripMenuItem.Text = "Wlog2000 Logbook"
+        Me.Wlog2000LogbookToolStripMenuItem.ToolTipText = "Wlog2000 LogBook Home Page"
         '
-        'ToolStripMenuItem3
+        'FTdxCATSplitterWebToolStripMenuItem
         '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem3.Text = "FTdxCAT&&Splitter Web"
-        Me.ToolStripMenuItem3.ToolTipText = "The FTdxCAT&Splitter Home web page!"
+        Me.FTdxCATSplitterWebToolStripMenuItem.Name = "FTdxCATSplitterWebToolStripMenuItem"
+        Me.FTdxCATSplitterWebToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.FTdxCATSplitterWebToolStripMenuItem.Text = "FTdxCAT&&Splitter Web"
+        Me.FTdxCATSplitterWebToolStripMenuItem.ToolTipText = "The FTdxCAT&Splitter Home web page!"
         '
         'ToolStripSeparator6
         '
@@ -659,26 +659,26 @@ Partial Class Form1
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.ToolStripSeparator6.Size = New System.Drawing.Size(315, 6)
         '
-        'HistoryNewsToolStripMenuItem
+        'HomePageToolStripMenuItem
         '
-        Me.HistoryNewsToolStripMenuItem.Name = "HistoryNewsToolStripMenuItem"
-        Me.HistoryNewsToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
-        Me.HistoryNewsToolStripMenuItem.Text = "DxClusterClick Home Page"
-        Me.HistoryNewsToolStripMenuItem.ToolTipText = "All info about this APP."
+        Me.HomePageToolStripMenuItem.Name = "HomePageToolStripMenuItem"
+        Me.HomePageToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.HomePageToolStripMenuItem.Text = "DxClusterClick Home Page"
+        Me.HomePageToolStripMenuItem.ToolTipText = "All info about this APP."
         '
-        'ToolStripMenuItem2
+        'FAQToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem2.Text = "DxClusterClick F.A.Q"
-        Me.ToolStripMenuItem2.ToolTipText = "Read the FAQ = Frequently Asked Questions"
+        Me.FAQToolStripMenuItem.Name = "FAQToolStripMenuItem"
+        Me.FAQToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.FAQToolStripMenuItem.Text = "DxClusterClick F.A.Q"
+        Me.FAQToolStripMenuItem.ToolTipText = "Read the FAQ = Frequently Asked Questions"
         '
-        'ToolStripMenuItem8
+        'HistoryToolStripMenuItem
         '
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem8.Text = "DxClusterClick History"
-        Me.ToolStripMenuItem8.ToolTipText = "Read the latest and upcoming news!"
+        Me.HistoryToolStripMenuItem.Name = "HistoryToolStripMenuItem"
+        Me.HistoryToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.HistoryToolStripMenuItem.Text = "DxClusterClick History"
+        Me.HistoryToolStripMenuItem.ToolTipText = "Read the latest and upcoming news!"
         '
         'ToolStripSeparator2
         '
@@ -697,83 +697,83 @@ Partial Class Form1
         Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
         Me.ToolStripSeparator16.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem12
+        'BANDWEBLINKUpdateToolStripMenuItem
         '
-        Me.ToolStripMenuItem12.ForeColor = System.Drawing.Color.Blue
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem12.Text = "BAND/WEBLINK menu online UPDATE"
+        Me.BANDWEBLINKUpdateToolStripMenuItem.ForeColor = System.Drawing.Color.Blue
+        Me.BANDWEBLINKUpdateToolStripMenuItem.Name = "BANDWEBLINKUpdateToolStripMenuItem"
+        Me.BANDWEBLINKUpdateToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.BANDWEBLINKUpdateToolStripMenuItem.Text = "BAND/WEBLINK menu online UPDATE"
         '
         'ToolStripSeparator3
         '
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.ToolStripSeparator3.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem1
+        'EDITModeIniToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem1.Text = "EDIT <mode.ini> file"
-        Me.ToolStripMenuItem1.ToolTipText = "This is the MODE to FREQUENCY configuration file!"
+        Me.EDITModeIniToolStripMenuItem.Name = "EDITModeIniToolStripMenuItem"
+        Me.EDITModeIniToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.EDITModeIniToolStripMenuItem.Text = "EDIT <mode.ini> file"
+        Me.EDITModeIniToolStripMenuItem.ToolTipText = "This is the MODE to FREQUENCY configuration file!"
         '
-        'ToolStripMenuItem6
+        'RESETModeIniToolStripMenuItem
         '
-        Me.ToolStripMenuItem6.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESETToolStripMenuItem})
-        Me.ToolStripMenuItem6.ForeColor = System.Drawing.Color.Red
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem6.Text = "RESET <mode.ini>"
-        Me.ToolStripMenuItem6.ToolTipText = "Reset the MODE.INI file to DEFAULT!"
+        Me.RESETModeIniToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESETModeIniToDefaultToolStripMenuItem})
+        Me.RESETModeIniToolStripMenuItem.ForeColor = System.Drawing.Color.Red
+        Me.RESETModeIniToolStripMenuItem.Name = "RESETModeIniToolStripMenuItem"
+        Me.RESETModeIniToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.RESETModeIniToolStripMenuItem.Text = "RESET <mode.ini>"
+        Me.RESETModeIniToolStripMenuItem.ToolTipText = "Reset the MODE.INI file to DEFAULT!"
         '
-        'RESETToolStripMenuItem
+        'RESETModeIniToDefaultToolStripMenuItem
         '
-        Me.RESETToolStripMenuItem.ForeColor = System.Drawing.Color.Red
-        Me.RESETToolStripMenuItem.Name = "RESETToolStripMenuItem"
-        Me.RESETToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
-        Me.RESETToolStripMenuItem.Text = "> RESET to default"
-        Me.RESETToolStripMenuItem.ToolTipText = "Reset the MODE.INI file to DEFAULT!"
+        Me.RESETModeIniToDefaultToolStripMenuItem.ForeColor = System.Drawing.Color.Red
+        Me.RESETModeIniToDefaultToolStripMenuItem.Name = "RESETModeIniToDefaultToolStripMenuItem"
+        Me.RESETModeIniToDefaultToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
+        Me.RESETModeIniToDefaultToolStripMenuItem.Text = "> RESET to default"
+        Me.RESETModeIniToDefaultToolStripMenuItem.ToolTipText = "Reset the MODE.INI file to DEFAULT!"
         '
         'ToolStripSeparator4
         '
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
         Me.ToolStripSeparator4.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem4
+        'EDITWEBLINKToolStripMenuItem
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem4.Text = "EDIT <WEBLINK> menu"
-        Me.ToolStripMenuItem4.ToolTipText = "This is the MENU WEB LINK configuration file!"
+        Me.EDITWEBLINKToolStripMenuItem.Name = "EDITWEBLINKToolStripMenuItem"
+        Me.EDITWEBLINKToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.EDITWEBLINKToolStripMenuItem.Text = "EDIT <WEBLINK> menu"
+        Me.EDITWEBLINKToolStripMenuItem.ToolTipText = "This is the MENU WEB LINK configuration file!"
         '
-        'ToolStripMenuItem5
+        'RESETWEBLINKToolStripMenuItem
         '
-        Me.ToolStripMenuItem5.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESETToolStripMenuItem1})
-        Me.ToolStripMenuItem5.ForeColor = System.Drawing.Color.Red
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem5.Text = "RESET <WEBLINK>"
-        Me.ToolStripMenuItem5.ToolTipText = "RESET the DxClusterCLick_Web.ini FILE to DEFAULT!"
+        Me.RESETWEBLINKToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESETWEBLINKToDefaultToolStripMenuItem})
+        Me.RESETWEBLINKToolStripMenuItem.ForeColor = System.Drawing.Color.Red
+        Me.RESETWEBLINKToolStripMenuItem.Name = "RESETWEBLINKToolStripMenuItem"
+        Me.RESETWEBLINKToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.RESETWEBLINKToolStripMenuItem.Text = "RESET <WEBLINK>"
+        Me.RESETWEBLINKToolStripMenuItem.ToolTipText = "RESET the DxClusterCLick_Web.ini FILE to DEFAULT!"
         '
-        'RESETToolStripMenuItem1
+        'RESETWEBLINKToDefaultToolStripMenuItem
         '
-        Me.RESETToolStripMenuItem1.ForeColor = System.Drawing.Color.Red
-        Me.RESETToolStripMenuItem1.Name = "RESETToolStripMenuItem1"
-        Me.RESETToolStripMenuItem1.Size = New System.Drawing.Size(195, 22)
-        Me.RESETToolStripMenuItem1.Text = "> RESET to default"
-        Me.RESETToolStripMenuItem1.ToolTipText = "RESET the DxClusterCLick_Web.ini FILE to DEFAULT!"
+        Me.RESETWEBLINKToDefaultToolStripMenuItem.ForeColor = System.Drawing.Color.Red
+        Me.RESETWEBLINKToDefaultToolStripMenuItem.Name = "RESETWEBLINKToDefaultToolStripMenuItem"
+        Me.RESETWEBLINKToDefaultToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
+        Me.RESETWEBLINKToDefaultToolStripMenuItem.Text = "> RESET to default"
+        Me.RESETWEBLINKToDefaultToolStripMenuItem.ToolTipText = "RESET the DxClusterCLick_Web.ini FILE to DEFAULT!"
         '
         'ToolStripSeparator1
         '
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem7
+        'FORCERESTARTAPPToolStripMenuItem
         '
-        Me.ToolStripMenuItem7.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESTARTAPPToolStripMenuItem})
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem7.Text = "FORCE RESTART APP"
-        Me.ToolStripMenuItem7.ToolTipText = "Force RESTART the APP!"
+        Me.FORCERESTARTAPPToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RESTARTAPPToolStripMenuItem})
+        Me.FORCERESTARTAPPToolStripMenuItem.Name = "FORCERESTARTAPPToolStripMenuItem"
+        Me.FORCERESTARTAPPToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.FORCERESTARTAPPToolStripMenuItem.Text = "FORCE RESTART APP"
+        Me.FORCERESTARTAPPToolStripMenuItem.ToolTipText = "Force RESTART the APP!"
         '
         'RESTARTAPPToolStripMenuItem
         '
@@ -788,13 +788,13 @@ Partial Class Form1
         Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
         Me.ToolStripSeparator7.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem11
+        'BACKUPRESTOREToolStripMenuItem
         '
-        Me.ToolStripMenuItem11.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator9, Me.BACKUPToolStripMenuItem, Me.ToolStripSeparator11, Me.RESTOREToolStripMenuItem, Me.ToolStripSeparator12})
-        Me.ToolStripMenuItem11.ForeColor = System.Drawing.Color.Blue
-        Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem11.Text = "BACKUP/RESTORE your CONFIG"
+        Me.BACKUPRESTOREToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator9, Me.BACKUPToolStripMenuItem, Me.ToolStripSeparator11, Me.RESTOREToolStripMenuItem, Me.ToolStripSeparator12})
+        Me.BACKUPRESTOREToolStripMenuItem.ForeColor = System.Drawing.Color.Blue
+        Me.BACKUPRESTOREToolStripMenuItem.Name = "BACKUPRESTOREToolStripMenuItem"
+        Me.BACKUPRESTOREToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.BACKUPRESTOREToolStripMenuItem.Text = "BACKUP/RESTORE your CONFIG"
         '
         'ToolStripSeparator9
         '
@@ -830,14 +830,14 @@ Partial Class Form1
         Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
         Me.ToolStripSeparator10.Size = New System.Drawing.Size(315, 6)
         '
-        'ToolStripMenuItem10
+        'DELETEOLDConfigOrCacheToolStripMenuItem
         '
-        Me.ToolStripMenuItem10.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator14, Me.DELETEOLDCONFIGToolStripMenuItem, Me.ToolStripSeparator13, Me.DELETEWEBCACHEToolStripMenuItem, Me.ToolStripSeparator15})
-        Me.ToolStripMenuItem10.ForeColor = System.Drawing.Color.Red
-        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(318, 22)
-        Me.ToolStripMenuItem10.Text = "DELETE OLD config or cache"
-        Me.ToolStripMenuItem10.ToolTipText = "Delete the OLD CONFIG if not in use. Please make your backup!"
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator14, Me.DELETEOLDCONFIGToolStripMenuItem, Me.ToolStripSeparator13, Me.DELETEWEBCACHEToolStripMenuItem, Me.ToolStripSeparator15})
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.ForeColor = System.Drawing.Color.Red
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.Name = "DELETEOLDConfigOrCacheToolStripMenuItem"
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.Size = New System.Drawing.Size(318, 22)
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.Text = "DELETE OLD config or cache"
+        Me.DELETEOLDConfigOrCacheToolStripMenuItem.ToolTipText = "Delete the OLD CONFIG if not in use. Please make your backup!"
         '
         'ToolStripSeparator14
         '
@@ -896,11 +896,11 @@ Partial Class Form1
         Me.WEBLINKToolStripMenuItem.Text = "WEBLINK"
         Me.WEBLINKToolStripMenuItem.ToolTipText = "Your 20 favorite web links!"
         '
-        'ToolStripMenuItem9
+        'InfoToolStripMenuItem
         '
-        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(24, 20)
-        Me.ToolStripMenuItem9.Text = "?"
+        Me.InfoToolStripMenuItem.Name = "InfoToolStripMenuItem"
+        Me.InfoToolStripMenuItem.Size = New System.Drawing.Size(24, 20)
+        Me.InfoToolStripMenuItem.Text = "?"
         '
         'Timer2
         '

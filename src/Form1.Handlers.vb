@@ -515,7 +515,7 @@ Partial Public Class Form1
         CambioLinkWeb()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub EDITModeIniToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EDITModeIniToolStripMenuItem.Click
 
         MessageBox.Show("Remember to restart the application after making changes to the file in <MENU>FORCE RESTART APP>.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -555,33 +555,33 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub HistoryNewsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HistoryNewsToolStripMenuItem.Click
+    Private Sub HomePageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HomePageToolStripMenuItem.Click
         ' Errors are ignored, so a WebView2 that is not ready leaves the page unchanged.
         On Error Resume Next
         webView.Source = New Uri("https://www.hamsoftware.example/dxclusterclick")
     End Sub
 
-    Private Sub HistoryNewsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HistoryNewsToolStripMenuItem1.Click
+    Private Sub Wlog2000LogbookToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Wlog2000LogbookToolStripMenuItem.Click
         On Error Resume Next
         webView.Source = New Uri("http://www.logbook-software.example")
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub FTdxCATSplitterWebToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FTdxCATSplitterWebToolStripMenuItem.Click
         On Error Resume Next
         webView.Source = New Uri("https://www.hamsoftware.example/ftdxcat")
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub FAQToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FAQToolStripMenuItem.Click
         On Error Resume Next
         webView.Source = New Uri("https://www.hamsoftware.example/dxclusterclick/faq.htm")
     End Sub
 
-    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+    Private Sub HistoryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HistoryToolStripMenuItem.Click
         On Error Resume Next
         webView.Source = New Uri("https://www.hamsoftware.example/dxclusterclick/history.htm")
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
+    Private Sub InfoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoToolStripMenuItem.Click
         MessageBox.Show("DxClusterClick " & appVersion, "DxClusterClick INFO", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
@@ -589,7 +589,7 @@ Partial Public Class Form1
         Application.Restart()
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem4.Click
+    Private Sub EDITWEBLINKToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EDITWEBLINKToolStripMenuItem.Click
 
         MessageBox.Show("Remember to restart the application after making changes to the file in <MENU>FORCE RESTART APP>.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -121,11 +121,11 @@ DX-World=https://www.dx-world.net/
         Return True
     End Function
 
-    Private Sub RESETToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESETToolStripMenuItem.Click
+    Private Sub RESETModeIniToDefaultToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESETModeIniToDefaultToolStripMenuItem.Click
         ResetIniFile("mode.ini", ModeIniDefault)
     End Sub
 
-    Private Sub RESETToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles RESETToolStripMenuItem1.Click
+    Private Sub RESETWEBLINKToDefaultToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RESETWEBLINKToDefaultToolStripMenuItem.Click
         If ResetIniFile("DxClusterClick_web.ini", WebIniDefault) Then PopulateWebLinksMenu()
     End Sub
 

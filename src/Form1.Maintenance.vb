@@ -316,7 +316,7 @@ Partial Public Class Form1
         Return False ' La finestra non è visibile su nessuno schermo
     End Function
 
-    Private Sub ToolStripMenuItem12_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem12.Click
+    Private Sub BANDWEBLINKUpdateToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BANDWEBLINKUpdateToolStripMenuItem.Click
         ' From here on, any error, including one raised inside Update_MENU or when setting the
         ' source, is skipped and execution continues with the next statement.
         On Error Resume Next

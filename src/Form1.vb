@@ -66,10 +66,10 @@ Partial Public Class Form1
 
     Friend WithEvents ComboBox1 As ComboBox
     Friend WithEvents Button13 As Button
-    Friend WithEvents RESETToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents RESETToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents RESETModeIniToDefaultToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RESETWEBLINKToDefaultToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RESTARTAPPToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents InfoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Button14 As Button
     Friend WithEvents btnZoomIn As Button
     Friend WithEvents btnZoomOut As Button
@@ -77,14 +77,14 @@ Partial Public Class Form1
     Friend WithEvents BtTitolo2 As Button
     Friend WithEvents BtTitolo3 As Button
     Friend WithEvents BtTitolo4 As Button
-    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents DELETEOLDConfigOrCacheToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DELETEOLDCONFIGToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
     Friend WithEvents BtTitolo5 As Button
     Friend WithEvents BtTitolo6 As Button
     Friend WithEvents BtTitolo7 As Button
     Friend WithEvents BtTitolo8 As Button
-    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents BACKUPRESTOREToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BACKUPToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RESTOREToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
@@ -99,7 +99,7 @@ Partial Public Class Form1
     Friend WithEvents BtTitolo10 As Button
     Friend WithEvents ChkResize As CheckBox
     Friend WithEvents Button15 As Button
-    Friend WithEvents ToolStripMenuItem12 As ToolStripMenuItem
+    Friend WithEvents BANDWEBLINKUpdateToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Label2 As Label
     Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
 

@@ -65,7 +65,7 @@ Public Class ConfigAndUpdatesTests
                     server.Write("dxclusterclick/dxclusterclick/DxClusterClick_web.ini", "Served=http://127.0.0.1:9/served" & vbLf)
                     Dim form = StartProgram()
                     Answers.Enqueue("Yes")
-                    form.ToolStripMenuItem12.PerformClick()
+                    form.BANDWEBLINKUpdateToolStripMenuItem.PerformClick()
                     Assert.True(WaitUntil(Function() Dialogs.Any(Function(d) d.Contains("successfully downloaded"))))
                     Assert.Equal("[HF]" & vbLf & "7.000-7.300=RTTY-U" & vbLf, File.ReadAllText(IniFile("mode.ini")))
                     Assert.Equal("Served=http://127.0.0.1:9/served" & vbLf, File.ReadAllText(IniFile("DxClusterClick_web.ini")))
