@@ -24,7 +24,7 @@ Partial Class Form1
     Friend WithEvents CheckBox1 As CheckBox
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents MENUToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents Button10 As Button
+    Friend WithEvents btnGo As Button
     Friend WithEvents HomePageToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Wlog2000LogbookToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FAQToolStripMenuItem As ToolStripMenuItem
@@ -39,11 +39,11 @@ Partial Class Form1
     Friend WithEvents TextBox2 As TextBox
     Friend WithEvents FTdxCATSplitterWebToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BtTitolo17 As Button
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnBack As Button
     Friend WithEvents WEBLINKToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents EDITWEBLINKToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
-    Friend WithEvents Button11 As Button
+    Friend WithEvents btnForward As Button
     Friend WithEvents RESETWEBLINKToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RESETModeIniToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As ToolStripSeparator

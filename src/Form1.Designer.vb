@@ -27,13 +27,13 @@ Partial Class Form1
         Me.BtTitolo18 = New System.Windows.Forms.Button()
         Me.BtTitolo19 = New System.Windows.Forms.Button()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
-        Me.Button10 = New System.Windows.Forms.Button()
+        Me.btnGo = New System.Windows.Forms.Button()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.BtTitolo17 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button11 = New System.Windows.Forms.Button()
-        Me.Button13 = New System.Windows.Forms.Button()
-        Me.Button14 = New System.Windows.Forms.Button()
+        Me.btnBack = New System.Windows.Forms.Button()
+        Me.btnForward = New System.Windows.Forms.Button()
+        Me.btnClear = New System.Windows.Forms.Button()
+        Me.btnRefresh = New System.Windows.Forms.Button()
         Me.btnZoomIn = New System.Windows.Forms.Button()
         Me.btnZoomOut = New System.Windows.Forms.Button()
         Me.BtTitolo1 = New System.Windows.Forms.Button()
@@ -47,7 +47,7 @@ Partial Class Form1
         Me.BtTitolo9 = New System.Windows.Forms.Button()
         Me.BtTitolo10 = New System.Windows.Forms.Button()
         Me.ChkResize = New System.Windows.Forms.CheckBox()
-        Me.Button15 = New System.Windows.Forms.Button()
+        Me.btnTranslate = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
@@ -325,17 +325,17 @@ Partial Class Form1
         Me.ToolTip1.SetToolTip(Me.CheckBox1, "If not writed, force http:// instead https:// on search...")
         Me.CheckBox1.UseVisualStyleBackColor = False
         '
-        'Button10
+        'btnGo
         '
-        Me.Button10.BackColor = System.Drawing.Color.Aqua
-        Me.Button10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button10.Location = New System.Drawing.Point(175, 81)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(41, 23)
-        Me.Button10.TabIndex = 26
-        Me.Button10.Text = "GO"
-        Me.ToolTip1.SetToolTip(Me.Button10, "Go to write web link!")
-        Me.Button10.UseVisualStyleBackColor = False
+        Me.btnGo.BackColor = System.Drawing.Color.Aqua
+        Me.btnGo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnGo.Location = New System.Drawing.Point(175, 81)
+        Me.btnGo.Name = "btnGo"
+        Me.btnGo.Size = New System.Drawing.Size(41, 23)
+        Me.btnGo.TabIndex = 26
+        Me.btnGo.Text = "GO"
+        Me.ToolTip1.SetToolTip(Me.btnGo, "Go to write web link!")
+        Me.btnGo.UseVisualStyleBackColor = False
         '
         'TextBox2
         '
@@ -365,54 +365,54 @@ Partial Class Form1
         "it goes to default...)")
         Me.BtTitolo17.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnBack
         '
-        Me.Button2.BackColor = System.Drawing.Color.Aqua
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Location = New System.Drawing.Point(1, 81)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(33, 23)
-        Me.Button2.TabIndex = 32
-        Me.Button2.Text = "<"
-        Me.ToolTip1.SetToolTip(Me.Button2, "Click to NAVIGATE GO BACK to the previous page...")
-        Me.Button2.UseVisualStyleBackColor = False
+        Me.btnBack.BackColor = System.Drawing.Color.Aqua
+        Me.btnBack.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnBack.Location = New System.Drawing.Point(1, 81)
+        Me.btnBack.Name = "btnBack"
+        Me.btnBack.Size = New System.Drawing.Size(33, 23)
+        Me.btnBack.TabIndex = 32
+        Me.btnBack.Text = "<"
+        Me.ToolTip1.SetToolTip(Me.btnBack, "Click to NAVIGATE GO BACK to the previous page...")
+        Me.btnBack.UseVisualStyleBackColor = False
         '
-        'Button11
+        'btnForward
         '
-        Me.Button11.BackColor = System.Drawing.Color.Aqua
-        Me.Button11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button11.Location = New System.Drawing.Point(36, 81)
-        Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(33, 23)
-        Me.Button11.TabIndex = 33
-        Me.Button11.Text = ">"
-        Me.ToolTip1.SetToolTip(Me.Button11, "Click to NAVIGATE GO FORWARD to the previous page...")
-        Me.Button11.UseVisualStyleBackColor = False
+        Me.btnForward.BackColor = System.Drawing.Color.Aqua
+        Me.btnForward.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnForward.Location = New System.Drawing.Point(36, 81)
+        Me.btnForward.Name = "btnForward"
+        Me.btnForward.Size = New System.Drawing.Size(33, 23)
+        Me.btnForward.TabIndex = 33
+        Me.btnForward.Text = ">"
+        Me.ToolTip1.SetToolTip(Me.btnForward, "Click to NAVIGATE GO FORWARD to the previous page...")
+        Me.btnForward.UseVisualStyleBackColor = False
         '
-        'Button13
+        'btnClear
         '
-        Me.Button13.BackColor = System.Drawing.Color.Aqua
-        Me.Button13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button13.Location = New System.Drawing.Point(616, 81)
-        Me.Button13.Name = "Button13"
-        Me.Button13.Size = New System.Drawing.Size(33, 23)
-        Me.Button13.TabIndex = 36
-        Me.Button13.Text = "X"
-        Me.ToolTip1.SetToolTip(Me.Button13, "Delete navigate box!")
-        Me.Button13.UseVisualStyleBackColor = False
+        Me.btnClear.BackColor = System.Drawing.Color.Aqua
+        Me.btnClear.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnClear.Location = New System.Drawing.Point(616, 81)
+        Me.btnClear.Name = "btnClear"
+        Me.btnClear.Size = New System.Drawing.Size(33, 23)
+        Me.btnClear.TabIndex = 36
+        Me.btnClear.Text = "X"
+        Me.ToolTip1.SetToolTip(Me.btnClear, "Delete navigate box!")
+        Me.btnClear.UseVisualStyleBackColor = False
         '
-        'Button14
+        'btnRefresh
         '
-        Me.Button14.BackColor = System.Drawing.Color.Aqua
-        Me.Button14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button14.Location = New System.Drawing.Point(71, 81)
-        Me.Button14.Name = "Button14"
-        Me.Button14.Size = New System.Drawing.Size(33, 23)
-        Me.Button14.TabIndex = 37
-        Me.Button14.Text = "🔄"
-        Me.Button14.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ToolTip1.SetToolTip(Me.Button14, "Click to REFRESH WEB PAGE...")
-        Me.Button14.UseVisualStyleBackColor = False
+        Me.btnRefresh.BackColor = System.Drawing.Color.Aqua
+        Me.btnRefresh.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRefresh.Location = New System.Drawing.Point(71, 81)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(33, 23)
+        Me.btnRefresh.TabIndex = 37
+        Me.btnRefresh.Text = "🔄"
+        Me.btnRefresh.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.ToolTip1.SetToolTip(Me.btnRefresh, "Click to REFRESH WEB PAGE...")
+        Me.btnRefresh.UseVisualStyleBackColor = False
         '
         'btnZoomIn
         '
@@ -582,16 +582,16 @@ Partial Class Form1
         Me.ToolTip1.SetToolTip(Me.ChkResize, "Check to auto-resize the command window to fit the width.")
         Me.ChkResize.UseVisualStyleBackColor = False
         '
-        'Button15
+        'btnTranslate
         '
-        Me.Button15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button15.Location = New System.Drawing.Point(874, 29)
-        Me.Button15.Name = "Button15"
-        Me.Button15.Size = New System.Drawing.Size(94, 23)
-        Me.Button15.TabIndex = 51
-        Me.Button15.Text = "TRANSLATE"
-        Me.ToolTip1.SetToolTip(Me.Button15, "Translate with Google to Windows language...")
-        Me.Button15.UseVisualStyleBackColor = True
+        Me.btnTranslate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnTranslate.Location = New System.Drawing.Point(874, 29)
+        Me.btnTranslate.Name = "btnTranslate"
+        Me.btnTranslate.Size = New System.Drawing.Size(94, 23)
+        Me.btnTranslate.TabIndex = 51
+        Me.btnTranslate.Text = "TRANSLATE"
+        Me.ToolTip1.SetToolTip(Me.btnTranslate, "Translate with Google to Windows language...")
+        Me.btnTranslate.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -922,7 +922,7 @@ Partial Class Form1
         Me.BackColor = System.Drawing.SystemColors.ActiveCaptionText
         Me.ClientSize = New System.Drawing.Size(1226, 461)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Button15)
+        Me.Controls.Add(Me.btnTranslate)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.ChkResize)
         Me.Controls.Add(Me.BtTitolo10)
@@ -937,14 +937,14 @@ Partial Class Form1
         Me.Controls.Add(Me.BtTitolo1)
         Me.Controls.Add(Me.btnZoomOut)
         Me.Controls.Add(Me.btnZoomIn)
-        Me.Controls.Add(Me.Button14)
-        Me.Controls.Add(Me.Button13)
+        Me.Controls.Add(Me.btnRefresh)
+        Me.Controls.Add(Me.btnClear)
         Me.Controls.Add(Me.ComboBox1)
-        Me.Controls.Add(Me.Button11)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnForward)
+        Me.Controls.Add(Me.btnBack)
         Me.Controls.Add(Me.BtTitolo17)
         Me.Controls.Add(Me.cmbBaudRate)
-        Me.Controls.Add(Me.Button10)
+        Me.Controls.Add(Me.btnGo)
         Me.Controls.Add(Me.LblFreq2)
         Me.Controls.Add(Me.BtTitolo19)
         Me.Controls.Add(Me.BtTitolo18)

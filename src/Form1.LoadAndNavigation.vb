@@ -238,24 +238,24 @@ document.addEventListener('dblclick', e => {
         End If
     End Sub
 
-    ' funzione asincrona per Button10
-    Private Async Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+    ' funzione asincrona per btnGo
+    Private Async Sub btnGo_Click(sender As Object, e As EventArgs) Handles btnGo.Click
         Await CaricaURL()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         webView.GoBack()
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+    Private Sub btnForward_Click(sender As Object, e As EventArgs) Handles btnForward.Click
         webView.GoForward()
     End Sub
 
-    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         webView.Reload()
     End Sub
 
-    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
+    Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         ComboBox1.Text = ""
     End Sub
 

@@ -279,7 +279,7 @@ Partial Public Class Form1
         Call AggiornaPosizioneWebView2()
     End Sub
 
-    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+    Private Sub btnTranslate_Click(sender As Object, e As EventArgs) Handles btnTranslate.Click
         Try
             ' Rileva la lingua del sistema operativo
             Dim osLanguage As String = System.Globalization.CultureInfo.CurrentUICulture.TwoLetterISOLanguageName ' Ad esempio "it", "fr", "de"

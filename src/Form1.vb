@@ -65,12 +65,12 @@ Partial Public Class Form1
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents ComboBox1 As ComboBox
-    Friend WithEvents Button13 As Button
+    Friend WithEvents btnClear As Button
     Friend WithEvents RESETModeIniToDefaultToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RESETWEBLINKToDefaultToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RESTARTAPPToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents InfoToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents Button14 As Button
+    Friend WithEvents btnRefresh As Button
     Friend WithEvents btnZoomIn As Button
     Friend WithEvents btnZoomOut As Button
     Friend WithEvents BtTitolo1 As Button
@@ -98,7 +98,7 @@ Partial Public Class Form1
     Friend WithEvents BtTitolo9 As Button
     Friend WithEvents BtTitolo10 As Button
     Friend WithEvents ChkResize As CheckBox
-    Friend WithEvents Button15 As Button
+    Friend WithEvents btnTranslate As Button
     Friend WithEvents BANDWEBLINKUpdateToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Label2 As Label
     Friend WithEvents ToolStripSeparator16 As ToolStripSeparator

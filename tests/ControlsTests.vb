@@ -16,21 +16,21 @@ Public Class ControlsTests
                 OpenPage(form, "<p>first</p>")
                 OpenPage(form, "<p>second</p>")
                 ' GO passes through about:blank, one more page to go back and forward over.
-                form.Button2.PerformClick()
-                form.Button2.PerformClick()
+                form.btnBack.PerformClick()
+                form.btnBack.PerformClick()
                 Assert.True(WaitUntil(Function() PageOf(form) = "first"))
-                form.Button11.PerformClick()
-                form.Button11.PerformClick()
+                form.btnForward.PerformClick()
+                form.btnForward.PerformClick()
                 Assert.True(WaitUntil(Function() PageOf(form) = "second"))
                 Pages(Browser(form).Source.AbsolutePath) = "<p>changed</p>"
-                form.Button14.PerformClick()
+                form.btnRefresh.PerformClick()
                 Assert.True(WaitUntil(Function() PageOf(form) = "changed"))
                 form.btnZoomIn.PerformClick()
                 Assert.Equal(1.1, Browser(form).ZoomFactor, 3)
                 form.btnZoomOut.PerformClick()
                 form.btnZoomOut.PerformClick()
                 Assert.Equal(0.9, Browser(form).ZoomFactor, 3)
-                form.Button13.PerformClick()
+                form.btnClear.PerformClick()
                 Assert.Equal("", form.ComboBox1.Text)
                 CloseProgram(form)
             End Sub)
@@ -50,7 +50,7 @@ Public Class ControlsTests
                 Assert.Equal(url, form.ComboBox1.Text)
                 form.CheckBox1.Checked = False
                 form.ComboBox1.Text = "127.0.0.1:9/page"
-                form.Button10.PerformClick()
+                form.btnGo.PerformClick()
                 Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = "https://127.0.0.1:9/page"))
                 CloseProgram(form)
             End Sub)
@@ -65,7 +65,7 @@ Public Class ControlsTests
                 OpenPage(form, "<p>shown</p>")
                 Dim shown = Browser(form).Source
                 form.ComboBox1.Text = "a b"
-                form.Button10.PerformClick()
+                form.btnGo.PerformClick()
                 Assert.Contains(Dialogs, Function(d) d.Contains("URL non valido"))
                 CloseProgram(form)
                 form = StartProgram()
@@ -89,14 +89,14 @@ Public Class ControlsTests
                 ' the list as an entry is selected (MONO-NOTES), and the saved history may hold it.
                 form.ComboBox1.Items.Clear()
                 form.ComboBox1.Text = "a b"
-                form.Button15.PerformClick()
+                form.btnTranslate.PerformClick()
                 Assert.Contains(Dialogs, Function(d) d.Contains("L'indirizzo da tradurre non è valido."))
                 Assert.Equal(page, Browser(form).Source)
                 form.ComboBox1.Text = page.AbsoluteUri
                 Dim language = Threading.Thread.CurrentThread.CurrentUICulture
                 Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("it-IT")
                 Try
-                    form.Button15.PerformClick()
+                    form.btnTranslate.PerformClick()
                 Finally
                     Threading.Thread.CurrentThread.CurrentUICulture = language
                 End Try

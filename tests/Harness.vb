@@ -147,7 +147,7 @@ Public Module Ui
     Public Sub OpenPage(form As Form1, html As String)
         Dim url = Serve(html)
         form.ComboBox1.Text = url
-        form.Button10.PerformClick()
+        form.btnGo.PerformClick()
         Assert.True(WaitUntil(Function() Browser(form).Source.AbsoluteUri = url AndAlso Browser(form).Controls(0).Text <> ""))
         WaitUntil(Function() False, 0.5)
     End Sub
