@@ -3,8 +3,6 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Richiesto da Progettazione Windows Form
-
     Private Sub BACKUPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BACKUPToolStripMenuItem.Click
         FaiBackup()
     End Sub
